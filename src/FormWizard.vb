@@ -67,6 +67,7 @@ Public Class FormWizard
                                 Label28.Visible = True
                             End If
                             PopulateTree()
+                            SaveSettings()
                             TabControl1.SelectedIndex = 5
                         End If
                     End If

@@ -1,0 +1,91 @@
+Imports CallCostAuditor.My
+Imports SollaRio
+
+Public Class WizardTests
+    <Fact>
+    Public Sub FirstStartOpensTheWizardWithItsHelpText()
+        UseCosts(False)
+        MySettings.Default.IsSetup = False
+        Dim help As New List(Of String)
+        Using form As New MainForm
+            Answer(Sub() form.Show(), Sub(f)
+                                          Dim wizard As FormWizard = CType(f, FormWizard)
+                                          help.AddRange({wizard.Label4, wizard.Label6, wizard.Label7, wizard.Label20, wizard.Label22, wizard.Label27, wizard.Label33}.Select(Function(l) l.Text))
+                                          wizard.Close()
+                                      End Sub)
+        End Using
+        Assert.Equal(7, help.Count)
+        Assert.All(help, Sub(text) Assert.NotEmpty(text))
+    End Sub
+
+    <Fact>
+    Public Sub CostsPerLocationAreSavedSummarizedAndPrinted()
+        UseCosts(False)
+        MySettings.Default.AreaCodeString = ""
+        MySettings.Default.AreaCodeAndPrefixString = ""
+        MySettings.Default.IsSetup = False
+        Using wizard As New FormWizard
+            wizard.Show()
+            wizard.NoAccountCodesRadioButton.Checked = True
+            wizard.Button1.PerformClick()
+            wizard.NoFlatRateRadioButton.Checked = True
+            wizard.CostPerMinuteTextBox.Text = "10"
+            wizard.Button1.PerformClick()
+            Answer(Sub() wizard.AddAreaCodeButton.PerformClick(), Typing("636"))
+            wizard.Button1.PerformClick()
+            wizard.AllowedAreaCodesList2.SelectedIndex = 0
+            Answer(Sub() wizard.AddExclusionButton.PerformClick(), Typing("575"))
+            wizard.Button1.PerformClick()
+
+            Dim tree As TreeView = wizard.CostTree
+            Dim local As TreeNode = tree.Nodes(0).Nodes(4)
+            Assert.Equal({"Default: 10 cents", "800: 0 cents", "636: 0 cents", "575: 10 cents"}, {tree.Nodes(0).Text, tree.Nodes(0).Nodes(0).Text, local.Text, local.Nodes(0).Text})
+            tree.SelectedNode = local.Nodes(0)
+            Answer(Sub() wizard.ModifyNodeButton.PerformClick(), Typing("12"))
+            Assert.Equal("575: 12 cents", local.Nodes(0).Text)
+            tree.SelectedNode = tree.Nodes(0)
+            Dim messages As New List(Of String)
+            Answer(Sub() wizard.AddNodeButton.PerformClick(), Typing("212 8"))
+            Answer(Sub() wizard.AddNodeButton.PerformClick(), Typing("63 6"), Reading(messages))
+            Assert.Equal({"Invalid."}, messages)
+            wizard.Button1.PerformClick()
+            Assert.Equal("800 0;888 0;866 0;877 0;636 0;212 8;", MySettings.Default.AreaCodeString)
+            Assert.Equal("636-575 12;", MySettings.Default.AreaCodeAndPrefixString)
+            Assert.Equal("Suggested address: " & Address, wizard.Label28.Text)
+
+            wizard.AdminPassBox1.Text = "1111"
+            wizard.AdminPassBox2.Text = "1111"
+            Answer(Sub() wizard.Button1.PerformClick(), Reading(messages))
+            Assert.Equal("Cannot communicate with NBX. Verify all information is correct", messages(1))
+            wizard.AdminPassBox1.Text = AdminPassword
+            wizard.AdminPassBox2.Text = AdminPassword
+            wizard.Button1.PerformClick()
+            Assert.Equal("Smith" & Space(15) & "Ann" & Space(17) & "101", wizard.ListBox1.Items(0))
+            wizard.Button1.PerformClick()
+            Assert.Contains(" Area code (212) XXX-XXXX costs 8 cents a minute", wizard.rtfbox.Text)
+            Assert.Contains("  Prefix (636) 575-XXXX  costs 12 cents a minute.", wizard.rtfbox.Text)
+            Assert.Equal(1, PreviewPages(wizard.PrintDocument1))
+            wizard.Button1.PerformClick()
+        End Using
+        Assert.True(MySettings.Default.IsSetup)
+    End Sub
+
+    <Fact>
+    Public Sub FlatRateWithoutLocalAreaCodesIsSaved()
+        UseCosts(False)
+        MySettings.Default.DefaultCost = 0
+        Using wizard As New FormWizard
+            wizard.Show()
+            wizard.YesAccountCodesRadioButton.Checked = True
+            wizard.Button1.PerformClick()
+            wizard.YesFlatRateRadioButton.Checked = True
+            wizard.CostPerMinuteTextBox.Text = "10"
+            wizard.Button1.PerformClick()
+            Answer(Sub() wizard.Button1.PerformClick(), Reading(New List(Of String), "Yes"))
+            Assert.Equal(5, wizard.TabControl1.SelectedIndex)
+        End Using
+        Assert.True(MySettings.Default.AccountCodes)
+        Assert.Equal(10.0, MySettings.Default.DefaultCost)
+        Assert.Equal(10.0, MyProject.Forms.MainForm.GetCallCost(New NBX.CallDataType With {.PartyCalled = "16365551111"}))
+    End Sub
+End Class
