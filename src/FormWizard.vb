@@ -397,7 +397,7 @@ Public Class FormWizard
     Private Sub RemoveNodeButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveNodeButton.Click
         ' Removing the base node empties the tree, so the default cost button is offered again.
         If CType(CostTree.SelectedNode, MyTreeNode).type = MyTreeNode.DataType.BASE Then SetDefaultCostButton.Enabled = True
-        CostTree.Nodes.Remove(CostTree.SelectedNode)
+        CostTree.SelectedNode.Remove()
         AddNodeButton.Enabled = False
         RemoveNodeButton.Enabled = False
         ModifyNodeButton.Enabled = False

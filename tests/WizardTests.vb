@@ -48,6 +48,17 @@ Public Class WizardTests
             Answer(Sub() wizard.AddNodeButton.PerformClick(), Typing("212 8"))
             Answer(Sub() wizard.AddNodeButton.PerformClick(), Typing("63 6"), Reading(messages))
             Assert.Equal({"Invalid."}, messages)
+            Answer(Sub() wizard.AddNodeButton.PerformClick(), Typing("313 5"))
+            Dim removed As TreeNode = tree.Nodes(0).Nodes(6)
+            tree.SelectedNode = removed
+            Answer(Sub() wizard.AddNodeButton.PerformClick(), Typing("444 9"))
+            tree.SelectedNode = local
+            Answer(Sub() wizard.AddNodeButton.PerformClick(), Typing("444 9"))
+            tree.SelectedNode = local.Nodes(1)
+            wizard.RemoveNodeButton.PerformClick()
+            tree.SelectedNode = removed
+            wizard.RemoveNodeButton.PerformClick()
+            Assert.Equal({6, 1}, {tree.Nodes(0).Nodes.Count, local.Nodes.Count})
             wizard.Button1.PerformClick()
             Assert.Equal("800 0;888 0;866 0;877 0;636 0;212 8;", MySettings.Default.AreaCodeString)
             Assert.Equal("636-575 12;", MySettings.Default.AreaCodeAndPrefixString)
@@ -64,6 +75,7 @@ Public Class WizardTests
             wizard.Button1.PerformClick()
             Assert.Contains(" Area code (212) XXX-XXXX costs 8 cents a minute", wizard.rtfbox.Text)
             Assert.Contains("  Prefix (636) 575-XXXX  costs 12 cents a minute.", wizard.rtfbox.Text)
+            Assert.DoesNotContain("444", wizard.rtfbox.Text)
             Assert.Equal(1, PreviewPages(wizard.PrintDocument1))
             wizard.Button1.PerformClick()
         End Using
