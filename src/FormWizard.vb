@@ -27,7 +27,7 @@ Public Class FormWizard
                 TabControl1.SelectedIndex = 3
             End If
             If TabControl1.SelectedIndex = 5 And YesFlatRateRadioButton.Checked Then
-                TabControl1.SelectedIndex = 3
+                TabControl1.SelectedIndex = 4
             End If
             TabControl1.SelectedIndex = TabControl1.SelectedIndex - 1
         End If
@@ -55,6 +55,7 @@ Public Class FormWizard
                     ' Only Yes moves on. No leaves the user on this tab to add codes.
                     If MsgBox("You have listed NO area codes to exclude, which means ALL calls will be charged as long distance. Is this ok?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         'LEAVE AREA CODES AS THEY ARE (EMPTY)
+                        AllowedAreaCodesList2.Items.Clear()
                         If NoFlatRateRadioButton.Checked = True Then
                             PopulateTree()
                             TabControl1.SelectedIndex = 4
@@ -329,7 +330,7 @@ Public Class FormWizard
         tempData = tempData.Replace(" ", "")
         If Not CostTree.Nodes.Count = 0 Then
             ' Val turns non-numeric text into 0, and a Cancel also yields 0.
-            CType(CostTree.TopNode, MyTreeNode).cost = Val(tempData)
+            CType(CostTree.Nodes(0), MyTreeNode).cost = Val(tempData)
         Else
             Dim baseNode As New MyTreeNode(Val(tempData), "", MyTreeNode.DataType.BASE)
             CostTree.Nodes.Add(baseNode)
@@ -357,11 +358,12 @@ Public Class FormWizard
 
     Private Sub ModifyNodeButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModifyNodeButton.Click
         Dim node As MyTreeNode = CostTree.SelectedNode
-        ' tempData is Object, so Replace is late-bound and the assignment to cost relies on
-        ' implicit conversion.
+        ' tempData is Object, so Replace is late-bound. A Cancel leaves the cost as it was, and
+        ' Val turns non-numeric text into 0.
         Dim tempData As Object = InputBox("Please enter a new cost to be associated with this item.", "Enter new cost")
         tempData = tempData.Replace(" ", "")
-        node.cost = tempData
+        If tempData = "" Then Exit Sub
+        node.cost = Val(tempData)
     End Sub
 
     Private Sub AddNodeButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNodeButton.Click
@@ -409,9 +411,10 @@ Public Class FormWizard
     Private goFinish As Boolean = False
     Private Sub SaveSettings()
         My.Settings.AccountCodes = YesAccountCodesRadioButton.Checked
-        ' Saves from the topMostNode field, not from whatever node CostTree currently shows as
-        ' root. Prefixes appear only in the second string.
-        My.Settings.DefaultCost = topMostNode.cost
+        ' Saves from the root that CostTree holds now, which is a new node once the user has
+        ' removed the base node and set a new default cost. Prefixes appear only in the second
+        ' string.
+        My.Settings.DefaultCost = CType(CostTree.Nodes(0), MyTreeNode).cost
         Dim areacode As MyTreeNode
         Dim prefix As MyTreeNode
         Dim i As Integer = 0
@@ -419,7 +422,7 @@ Public Class FormWizard
         'Save Area codes and prefixes
         My.Settings.AreaCodeString = String.Empty
         My.Settings.AreaCodeAndPrefixString = String.Empty
-        For Each areacode In topMostNode.Nodes
+        For Each areacode In CostTree.Nodes(0).Nodes
             ' Str gives non-negative numbers a leading space. Area 636 at 6 cents saves as "636
             ' 6;", and prefix 575 at 12 under it saves as "636-575 12;".
             My.Settings.AreaCodeString &= areacode.data & Str(areacode.cost) & ";"
@@ -436,7 +439,7 @@ Public Class FormWizard
         rtfbox.Text = ""
         addline("                    NBX Call Cost Auditor                 ")
         ' Only the title line exists at this point, so the bold font applies to it alone.
-        rtfbox.SelectAll()
+        rtfbox.Select(0, rtfbox.TextLength)
         rtfbox.SelectionFont = New Font("Tahoma", 16, FontStyle.Bold)
         addline("")
         addline("NBX Call Cost Auditor Summary")
@@ -476,10 +479,10 @@ Public Class FormWizard
         Else
             addline("* You have specified cost per area code and prefix.")
             'Default cost
-            addline("The default rate is " & CType(CostTree.TopNode, MyTreeNode).cost & " cents a minute.")
+            addline("The default rate is " & CType(CostTree.Nodes(0), MyTreeNode).cost & " cents a minute.")
             Dim overallNode As MyTreeNode
             Dim prefixNode As MyTreeNode
-            For Each overallNode In CostTree.TopNode.Nodes
+            For Each overallNode In CostTree.Nodes(0).Nodes
                 addline(" Area code (" & overallNode.data & ") XXX-XXXX" & " costs " & overallNode.cost & " cents a minute, unless excluded per local call rules.")
                 For Each prefixNode In overallNode.Nodes
                     addline("  Prefix (" & overallNode.data & ") " & prefixNode.data & "-XXXX " & " costs " & prefixNode.cost & " cents a minute.")

@@ -83,21 +83,66 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub FlatRateWithoutLocalAreaCodesIsSaved()
+    Public Sub FlatRateWithoutLocalAreaCodesIsSavedAndSummarizedOnEveryRun()
         UseCosts(False)
         MySettings.Default.DefaultCost = 0
-        Using wizard As New FormWizard
-            wizard.Show()
-            wizard.YesAccountCodesRadioButton.Checked = True
-            wizard.Button1.PerformClick()
-            wizard.YesFlatRateRadioButton.Checked = True
-            wizard.CostPerMinuteTextBox.Text = "10"
-            wizard.Button1.PerformClick()
-            Answer(Sub() wizard.Button1.PerformClick(), Reading(New List(Of String), "Yes"))
-            Assert.Equal(5, wizard.TabControl1.SelectedIndex)
-        End Using
+        For run As Integer = 1 To 2
+            Using wizard As New FormWizard
+                wizard.Show()
+                wizard.YesAccountCodesRadioButton.Checked = True
+                wizard.Button1.PerformClick()
+                wizard.YesFlatRateRadioButton.Checked = True
+                wizard.CostPerMinuteTextBox.Text = "10"
+                wizard.Button1.PerformClick()
+                Answer(Sub() wizard.Button1.PerformClick(), Reading(New List(Of String), "Yes"))
+                Assert.Equal(5, wizard.TabControl1.SelectedIndex)
+                wizard.Button1.PerformClick()
+                wizard.Button1.PerformClick()
+                Assert.Contains("* You have chosen a flat minute rate at 10 cents a minute.", wizard.rtfbox.Text)
+            End Using
+        Next
         Assert.True(MySettings.Default.AccountCodes)
         Assert.Equal(10.0, MySettings.Default.DefaultCost)
         Assert.Equal(10.0, MyProject.Forms.MainForm.GetCallCost(New NBX.CallDataType With {.PartyCalled = "16365551111"}))
+    End Sub
+
+    <Fact>
+    Public Sub CostStepEditsAreWhatIsSavedAndSummarized()
+        UseCosts(False)
+        Using wizard As New FormWizard
+            wizard.Show()
+            wizard.NoAccountCodesRadioButton.Checked = True
+            wizard.Button1.PerformClick()
+            wizard.NoFlatRateRadioButton.Checked = True
+            wizard.CostPerMinuteTextBox.Text = "10"
+            wizard.Button1.PerformClick()
+            Answer(Sub() wizard.AddAreaCodeButton.PerformClick(), Typing("636"))
+            wizard.Button1.PerformClick()
+            wizard.Button2.PerformClick()
+            wizard.AllowedAreaCodesList.SelectedIndex = 0
+            wizard.RemoveAreaCodeButton.PerformClick()
+            Answer(Sub() wizard.Button1.PerformClick(), Reading(New List(Of String), "Yes"))
+            Dim tree As TreeView = wizard.CostTree
+            Assert.Equal(4, tree.Nodes(0).Nodes.Count)
+
+            tree.SelectedNode = tree.Nodes(0).Nodes(0)
+            Answer(Sub() wizard.ModifyNodeButton.PerformClick(), Sub(f) Press(f, "Cancel"))
+            Assert.Equal("800: 0 cents", tree.Nodes(0).Nodes(0).Text)
+            tree.SelectedNode = tree.Nodes(0)
+            wizard.RemoveNodeButton.PerformClick()
+            Answer(Sub() wizard.SetDefaultCostButton.PerformClick(), Typing("7"))
+            For code As Integer = 201 To 212
+                Answer(Sub() wizard.AddNodeButton.PerformClick(), Typing(code & " 8"))
+            Next
+            tree.Nodes(0).LastNode.EnsureVisible()
+            Assert.NotSame(tree.Nodes(0), tree.TopNode)
+            wizard.Button1.PerformClick()
+            Assert.Equal(7.0, MySettings.Default.DefaultCost)
+            Assert.StartsWith("201 8;202 8;", MySettings.Default.AreaCodeString)
+
+            wizard.Button1.PerformClick()
+            wizard.Button1.PerformClick()
+            Assert.Contains("The default rate is 7 cents a minute." & vbCrLf & " Area code (201) XXX-XXXX costs 8", wizard.rtfbox.Text)
+        End Using
     End Sub
 End Class
