@@ -2,6 +2,21 @@ Imports CallCostAuditor.My
 Imports SollaRio
 
 Public Class WizardTests
+    ''' <summary>
+    ''' Shows the wizard and takes it to the prefix step: by extension, per location at a
+    ''' default of 10 cents, with 636 as the local area code.
+    ''' </summary>
+    Private Sub ToPrefixStepWithLocalAreaCode636(ByVal wizard As FormWizard)
+        wizard.Show()
+        wizard.NoAccountCodesRadioButton.Checked = True
+        wizard.Button1.PerformClick()
+        wizard.NoFlatRateRadioButton.Checked = True
+        wizard.CostPerMinuteTextBox.Text = "10"
+        wizard.Button1.PerformClick()
+        Answer(Sub() wizard.AddAreaCodeButton.PerformClick(), Typing("636"))
+        wizard.Button1.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub FirstStartOpensTheWizardWithItsHelpText()
         UseCosts(False)
@@ -25,14 +40,7 @@ Public Class WizardTests
         MySettings.Default.AreaCodeAndPrefixString = ""
         MySettings.Default.IsSetup = False
         Using wizard As New FormWizard
-            wizard.Show()
-            wizard.NoAccountCodesRadioButton.Checked = True
-            wizard.Button1.PerformClick()
-            wizard.NoFlatRateRadioButton.Checked = True
-            wizard.CostPerMinuteTextBox.Text = "10"
-            wizard.Button1.PerformClick()
-            Answer(Sub() wizard.AddAreaCodeButton.PerformClick(), Typing("636"))
-            wizard.Button1.PerformClick()
+            ToPrefixStepWithLocalAreaCode636(wizard)
             wizard.AllowedAreaCodesList2.SelectedIndex = 0
             Answer(Sub() wizard.AddExclusionButton.PerformClick(), Typing("575"))
             wizard.Button1.PerformClick()
@@ -110,14 +118,7 @@ Public Class WizardTests
     Public Sub CostStepEditsAreWhatIsSavedAndSummarized()
         UseCosts(False)
         Using wizard As New FormWizard
-            wizard.Show()
-            wizard.NoAccountCodesRadioButton.Checked = True
-            wizard.Button1.PerformClick()
-            wizard.NoFlatRateRadioButton.Checked = True
-            wizard.CostPerMinuteTextBox.Text = "10"
-            wizard.Button1.PerformClick()
-            Answer(Sub() wizard.AddAreaCodeButton.PerformClick(), Typing("636"))
-            wizard.Button1.PerformClick()
+            ToPrefixStepWithLocalAreaCode636(wizard)
             wizard.Button2.PerformClick()
             wizard.AllowedAreaCodesList.SelectedIndex = 0
             wizard.RemoveAreaCodeButton.PerformClick()
