@@ -167,7 +167,6 @@ Public Class FormWizard
             Case 7
                 ' IsSetup is saved only here, so cancelling or closing earlier leaves the tool not
                 ' set up.
-                goFinish = True
                 My.Settings.IsSetup = True
                 My.Settings.Save()
                 Me.Close()
@@ -254,15 +253,12 @@ Public Class FormWizard
             ExclusionsList.Items.Clear()
             'Pull exclusions
             Dim tempString As String
-            Dim ss() As String
             ' In VB a string compared with Nothing equals "", so this skips both a missing key and
             ' an empty value.
             If Not exclusions.Get(AllowedAreaCodesList2.SelectedItem) = Nothing Then
-                tempString = exclusions.Get(AllowedAreaCodesList2.SelectedItem)
-                ss = tempString.Split(",")
                 ' NameValueCollection.Get joins every value added under one key with commas, so
                 ' Split(",") recovers the individual prefixes.
-                For Each tempString In exclusions.Get(AllowedAreaCodesList2.SelectedItem).ToString.Split(",")
+                For Each tempString In exclusions.Get(AllowedAreaCodesList2.SelectedItem).Split(",")
                     ExclusionsList.Items.Add(tempString)
                 Next
             End If
@@ -299,7 +295,7 @@ Public Class FormWizard
         'Get exclusions
         Dim tempString, ss() As String
         If Not exclusions.Get(AllowedAreaCodesList2.SelectedItem) = Nothing Then
-            ss = exclusions.Get(AllowedAreaCodesList2.SelectedItem).ToString.Split(",")
+            ss = exclusions.Get(AllowedAreaCodesList2.SelectedItem).Split(",")
             ' The key is removed, then every value except the selected one is re-added. Every copy
             ' of a duplicated prefix is dropped, and the key vanishes once its last prefix goes.
             exclusions.Remove(AllowedAreaCodesList2.SelectedItem)
@@ -358,9 +354,8 @@ Public Class FormWizard
 
     Private Sub ModifyNodeButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModifyNodeButton.Click
         Dim node As MyTreeNode = CostTree.SelectedNode
-        ' tempData is Object, so Replace is late-bound. A Cancel leaves the cost as it was, and
-        ' Val turns non-numeric text into 0.
-        Dim tempData As Object = InputBox("Please enter a new cost to be associated with this item.", "Enter new cost")
+        ' A Cancel leaves the cost as it was, and Val turns non-numeric text into 0.
+        Dim tempData As String = InputBox("Please enter a new cost to be associated with this item.", "Enter new cost")
         tempData = tempData.Replace(" ", "")
         If tempData = "" Then Exit Sub
         node.cost = Val(tempData)
@@ -393,7 +388,6 @@ Public Class FormWizard
             Case MyTreeNode.DataType.PREFIX
                 Exit Sub
         End Select
-        Exit Sub
     End Sub
 
     Private Sub RemoveNodeButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveNodeButton.Click
@@ -408,7 +402,6 @@ Public Class FormWizard
 #End Region
 
 #Region "Cycle through shit"
-    Private goFinish As Boolean = False
     Private Sub SaveSettings()
         My.Settings.AccountCodes = YesAccountCodesRadioButton.Checked
         ' Saves from the root that CostTree holds now, which is a new node once the user has
@@ -417,8 +410,6 @@ Public Class FormWizard
         My.Settings.DefaultCost = CType(CostTree.Nodes(0), MyTreeNode).cost
         Dim areacode As MyTreeNode
         Dim prefix As MyTreeNode
-        Dim i As Integer = 0
-        Dim c As Integer = 0
         'Save Area codes and prefixes
         My.Settings.AreaCodeString = String.Empty
         My.Settings.AreaCodeAndPrefixString = String.Empty
