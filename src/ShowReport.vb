@@ -17,25 +17,25 @@ Public Class Showreport
     End Sub
 
     Private Sub Showreport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim UserReport As String
+        Dim codeColumnTabs As String
         Dim ext As String
-        Dim datein As Date = MainForm.DateTimePicker1.Value
-        Dim datein2 As Date = MainForm.DateTimePicker2.Value
+        Dim periodStart As Date = MainForm.DateTimePicker1.Value
+        Dim periodEnd As Date = MainForm.DateTimePicker2.Value
 
         ' Truncates the start to midnight, so the whole first day is included.
-        datein = datein.AddHours(-datein.Hour)
-        datein = datein.AddSeconds(-datein.Second)
-        datein = datein.AddMinutes(-datein.Minute)
+        periodStart = periodStart.AddHours(-periodStart.Hour)
+        periodStart = periodStart.AddSeconds(-periodStart.Second)
+        periodStart = periodStart.AddMinutes(-periodStart.Minute)
 
 
         ' Moves the end to 23:59:59 of its day. Both bounds are compared inclusively, so calls on
         ' the last day count.
-        datein2 = datein2.AddHours(-datein2.Hour)
-        datein2 = datein2.AddSeconds(-datein2.Second)
-        datein2 = datein2.AddMinutes(-datein2.Minute)
-        datein2 = datein2.AddHours(+23)
-        datein2 = datein2.AddMinutes(+59)
-        datein2 = datein2.AddSeconds(+59)
+        periodEnd = periodEnd.AddHours(-periodEnd.Hour)
+        periodEnd = periodEnd.AddSeconds(-periodEnd.Second)
+        periodEnd = periodEnd.AddMinutes(-periodEnd.Minute)
+        periodEnd = periodEnd.AddHours(+23)
+        periodEnd = periodEnd.AddMinutes(+59)
+        periodEnd = periodEnd.AddSeconds(+59)
 
         RichTextBoxEx1.Font = New Font("Tahoma", 10, FontStyle.Regular)
 
@@ -56,7 +56,7 @@ Public Class Showreport
             header = "UNREGISTERED - UP TO 10 RECORDS WILL BE SHOWN" + vbCrLf + header
         End If
 
-        header = header + vbTab + datein.ToString + " - " + datein2.ToString + vbCrLf
+        header = header + vbTab + periodStart.ToString + " - " + periodEnd.ToString + vbCrLf
 
         RichTextBoxEx1.AppendText(header)
         RichTextBoxEx1.SelectAll()
@@ -66,12 +66,12 @@ Public Class Showreport
 
         ext = MainForm.TextBox1.Text
 
-        UserReport = vbTab
+        codeColumnTabs = vbTab
         For Each calldata In MainForm.CallRecords
             ' Widens the account-code column for long codes. Each record can add at most one tab,
-            ' so UserReport.Length is the tab count.
-            If (calldata.authCode.Length / 4) > UserReport.Length Then
-                UserReport = UserReport + vbTab
+            ' so codeColumnTabs.Length is the tab count.
+            If (calldata.authCode.Length / 4) > codeColumnTabs.Length Then
+                codeColumnTabs = codeColumnTabs + vbTab
             End If
         Next
 
@@ -86,7 +86,7 @@ Public Class Showreport
             Dim numIn As Integer
             Dim numOut As Integer
 
-            RichTextBoxEx1.AppendText(vbCrLf + "Account" + UserReport + "Date & " + Chr(9) + Chr(9) + Chr(9) + "Number" + Chr(9) + Chr(9) + "Cost Per" + Chr(9) + "Duration" + Chr(9) + "Call" + vbCrLf + " Code" + UserReport + " Time" + Chr(9) + Chr(9) + Chr(9) + " Called" + Chr(9) + Chr(9) + " Minute" + Chr(9) + Chr(9) + " (Seconds)" + Chr(9) + "Cost" + vbCrLf + vbCrLf)
+            RichTextBoxEx1.AppendText(vbCrLf + "Account" + codeColumnTabs + "Date & " + Chr(9) + Chr(9) + Chr(9) + "Number" + Chr(9) + Chr(9) + "Cost Per" + Chr(9) + "Duration" + Chr(9) + "Call" + vbCrLf + " Code" + codeColumnTabs + " Time" + Chr(9) + Chr(9) + Chr(9) + " Called" + Chr(9) + Chr(9) + " Minute" + Chr(9) + Chr(9) + " (Seconds)" + Chr(9) + "Cost" + vbCrLf + vbCrLf)
 
             numIn = 0
             numOut = 0
@@ -97,7 +97,7 @@ Public Class Showreport
 
                     ' Zero-cost calls are listed only when CheckBox1 is checked. Incoming calls
                     ' are counted but never priced or listed.
-                    If ((userCallCost <> 0) Or (MainForm.CheckBox1.Checked = True)) And (calldata.startTime >= datein) And (calldata.startTime <= datein2) And (calldata.theType = NBX.CallType.Outgoing) Then
+                    If ((userCallCost <> 0) Or (MainForm.CheckBox1.Checked = True)) And (calldata.startTime >= periodStart) And (calldata.startTime <= periodEnd) And (calldata.theType = NBX.CallType.Outgoing) Then
                         ' Calls are billed in started 6-second blocks at a tenth of the per-minute
                         ' rate, in hundredths of the currency unit. A rate of 12 and 61 seconds
                         ' give Ceiling(61 / 6) = 11 blocks, so 12 / 10 * 11 = 13.2, shown as 0.132
@@ -109,7 +109,7 @@ Public Class Showreport
 
                         Dim spacer As String = Chr(9) + Chr(9)
 
-                        For i = 0 To ((UserReport.Length - calldata.authCode.Length) / 4)
+                        For i = 0 To ((codeColumnTabs.Length - calldata.authCode.Length) / 4)
                             spacer = spacer + Chr(9)
                         Next
 
@@ -124,7 +124,7 @@ Public Class Showreport
                             ' Skips the remaining records but still writes the totals.
                             GoTo further
                         End If
-                    ElseIf (calldata.startTime >= datein) And (calldata.startTime <= datein2) And (calldata.theType = NBX.CallType.Incoming) Then
+                    ElseIf (calldata.startTime >= periodStart) And (calldata.startTime <= periodEnd) And (calldata.theType = NBX.CallType.Incoming) Then
                         numIn = numIn + 1
                     End If
                 End If
@@ -155,7 +155,7 @@ further:
                 If calldata.OriginatingExtension = ext Then
                     Dim userCallCost = MainForm.GetCallCost(calldata)
 
-                    If ((userCallCost <> 0) Or (MainForm.CheckBox1.Checked = True)) And (calldata.startTime >= datein) And (calldata.startTime <= datein2) And (calldata.theType = NBX.CallType.Outgoing) Then
+                    If ((userCallCost <> 0) Or (MainForm.CheckBox1.Checked = True)) And (calldata.startTime >= periodStart) And (calldata.startTime <= periodEnd) And (calldata.theType = NBX.CallType.Outgoing) Then
                         ' Same 6-second block billing as the account-code branch. Keep the two
                         ' formulas in step.
                         Dim billableCallCost = userCallCost / 10 * Math.Ceiling(calldata.secondDuration / 6)
@@ -174,7 +174,7 @@ further:
                             Exit For
                         End If
                     End If
-                ElseIf (calldata.DestinationExtension = ext) And (calldata.startTime >= datein) And (calldata.startTime <= datein2) And (calldata.theType = NBX.CallType.Incoming) Then
+                ElseIf (calldata.DestinationExtension = ext) And (calldata.startTime >= periodStart) And (calldata.startTime <= periodEnd) And (calldata.theType = NBX.CallType.Incoming) Then
                     numIn = numIn + 1
                 End If
             Next
